@@ -7,10 +7,6 @@
 ''' </summary>
 Module Ayuda
 
-    Function Carpeta() As String
-        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "mp3record." & Path.GetRandomFileName())).FullName
-    End Function
-
     ''' <summary>
     ''' Writes about segundos of silent MPEG-1 Layer III frames (32 kbps, 44.1 kHz, mono) and tags
     ''' them; autor Nothing leaves the file without an interpreter.
@@ -74,3 +70,17 @@ Module Ayuda
     End Sub
 
 End Module
+
+''' <summary>
+''' A test with a folder of its own for the files it makes, removed when the test ends.
+''' </summary>
+Public MustInherit Class ConCarpeta
+    Implements IDisposable
+
+    Protected ReadOnly carpeta As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "mp3record." & Path.GetRandomFileName())).FullName
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(carpeta, True)
+    End Sub
+
+End Class

@@ -5,6 +5,7 @@ Imports MP3Record
 ''' Reproducción" on the main window.
 ''' </summary>
 Public Class FrmListaTests
+    Inherits ConCarpeta
 
     Private Function VerLista(ByVal f As FrmPlayer, ByVal lista As String) As FrmLista
         f.Show()
@@ -15,7 +16,7 @@ Public Class FrmListaTests
 
     <Fact>
     Public Sub VerEditarYGuardarLaLista()
-        Dim lista As String = Ayuda.Lista(Ayuda.Carpeta())
+        Dim lista As String = Ayuda.Lista(carpeta)
         Dim texto As String = File.ReadAllText(lista)
         Using f As New FrmPlayer
             Dim l As FrmLista = VerLista(f, lista)
@@ -37,7 +38,7 @@ Public Class FrmListaTests
 
     <Fact>
     Public Sub CerrarSinEditarDejaLaLista()
-        Dim lista As String = Ayuda.Lista(Ayuda.Carpeta())
+        Dim lista As String = Ayuda.Lista(carpeta)
         Dim bytes As Byte() = File.ReadAllBytes(lista)
         Using f As New FrmPlayer
             VerLista(f, lista).CmdCerrar.PerformClick()

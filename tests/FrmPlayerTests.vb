@@ -5,6 +5,7 @@ Imports MP3Record
 ''' is answered from the test (Ayuda.Abrir).
 ''' </summary>
 Public Class FrmPlayerTests
+    Inherits ConCarpeta
 
     <Fact>
     Public Sub Inicio()
@@ -18,7 +19,6 @@ Public Class FrmPlayerTests
 
     <Fact>
     Public Sub AbrirCargaYReproduceSegunLaExtension()
-        Dim carpeta As String = Ayuda.Carpeta()
         Using f As New FrmPlayer
             f.Show()
             Abrir(f, Lista(carpeta))
@@ -39,7 +39,6 @@ Public Class FrmPlayerTests
 
     <Fact>
     Public Sub MuestraLoQueSuena()
-        Dim carpeta As String = Ayuda.Carpeta()
         Using f As New FrmPlayer
             f.Show()
             Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
@@ -59,7 +58,7 @@ Public Class FrmPlayerTests
     Public Sub TiempoTranscurridoSigueTrasLaPausa()
         Using f As New FrmPlayer
             f.Show()
-            Abrir(f, Mp3(Ayuda.Carpeta(), "uno.mp3", "Uno", "Ana", 75))
+            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
             Esperar(1300)
             Assert.Equal("00:01", f.lblTiempoReproduccion.Text)
             f.CmdPausa.PerformClick()
@@ -73,7 +72,7 @@ Public Class FrmPlayerTests
     Public Sub PausaDetieneLaCuenta()
         Using f As New FrmPlayer
             f.Show()
-            Abrir(f, Mp3(Ayuda.Carpeta(), "uno.mp3", "Uno", "Ana", 75))
+            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
             Esperar(1300)
             f.CmdPausa.PerformClick()
             Assert.True(f.CmdReproducir.Enabled)
@@ -87,7 +86,7 @@ Public Class FrmPlayerTests
     Public Sub ReproducirReanuda()
         Using f As New FrmPlayer
             f.Show()
-            Abrir(f, Mp3(Ayuda.Carpeta(), "uno.mp3", "Uno", "Ana", 75))
+            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
             f.CmdPausa.PerformClick()
             Assert.True(f.CmdReproducir.Enabled)
             f.CmdReproducir.PerformClick()
@@ -101,7 +100,7 @@ Public Class FrmPlayerTests
     Public Sub DetenerVuelveACero()
         Using f As New FrmPlayer
             f.Show()
-            Abrir(f, Mp3(Ayuda.Carpeta(), "uno.mp3", "Uno", "Ana", 75))
+            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
             Esperar(1300)
             f.CmdDetener.PerformClick()
             Esperar(300)
@@ -115,7 +114,7 @@ Public Class FrmPlayerTests
     Public Sub PrevioYSiguienteEnLaLista()
         Using f As New FrmPlayer
             f.Show()
-            Abrir(f, Lista(Ayuda.Carpeta()))
+            Abrir(f, Lista(carpeta))
             f.CmdSiguiente.PerformClick()
             Assert.Equal("Dos", f.lblCancion.Text)
             Assert.Equal("Beto", f.lblInterprete.Text)
