@@ -21,19 +21,18 @@ Public Class FrmPlayerTests
     Public Sub AbrirCargaYReproduceSegunLaExtension()
         Using f As New FrmPlayer
             f.Show()
-            Abrir(f, Lista(carpeta))
-            Assert.True(f.CmdVerLista.Enabled)
-            Assert.Equal("Uno", f.lblCancion.Text)
-
             Abrir(f, Mp3(carpeta, "tres.mp3", "Tres", "Ana", 2))
             Assert.False(f.CmdVerLista.Enabled)
             Assert.Equal("Tres", f.lblCancion.Text)
             Assert.True(f.CmdPausa.Enabled)
 
+            Abrir(f, Lista(carpeta))
+            Assert.True(f.CmdVerLista.Enabled)
+            Assert.Equal("Uno", f.lblCancion.Text)
+
             Abrir(f, Nothing)
-            Assert.Equal("Tres", f.lblCancion.Text)
-            Assert.False(f.CmdVerLista.Enabled)
-            Assert.True(f.CmdPausa.Enabled)
+            Assert.Equal("Uno", f.lblCancion.Text)
+            Assert.True(f.CmdVerLista.Enabled)
         End Using
     End Sub
 
