@@ -7,6 +7,16 @@ Imports MP3Record
 Public Class FrmPlayerTests
     Inherits ConCarpeta
 
+    ''' <summary>
+    ''' A shown FrmPlayer playing "Uno" by Ana (75 s), opened with Abrir.
+    ''' </summary>
+    Private Function ReproduciendoUno() As FrmPlayer
+        Dim f As New FrmPlayer
+        f.Show()
+        Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
+        Return f
+    End Function
+
     <Fact>
     Public Sub Inicio()
         Using f As New FrmPlayer
@@ -38,9 +48,7 @@ Public Class FrmPlayerTests
 
     <Fact>
     Public Sub MuestraLoQueSuena()
-        Using f As New FrmPlayer
-            f.Show()
-            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
+        Using f As FrmPlayer = ReproduciendoUno()
             Assert.Equal("Uno", f.lblCancion.Text)
             Assert.Equal("Ana", f.lblInterprete.Text)
             Assert.Equal("01:15", f.lblTiempocancion.Text)
@@ -55,9 +63,7 @@ Public Class FrmPlayerTests
 
     <Fact>
     Public Sub TiempoTranscurridoSigueTrasLaPausa()
-        Using f As New FrmPlayer
-            f.Show()
-            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
+        Using f As FrmPlayer = ReproduciendoUno()
             Esperar(1300)
             Assert.Equal("00:01", f.lblTiempoReproduccion.Text)
             f.CmdPausa.PerformClick()
@@ -69,9 +75,7 @@ Public Class FrmPlayerTests
 
     <Fact>
     Public Sub PausaDetieneLaCuenta()
-        Using f As New FrmPlayer
-            f.Show()
-            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
+        Using f As FrmPlayer = ReproduciendoUno()
             Esperar(1300)
             f.CmdPausa.PerformClick()
             Assert.True(f.CmdReproducir.Enabled)
@@ -83,9 +87,7 @@ Public Class FrmPlayerTests
 
     <Fact>
     Public Sub ReproducirReanuda()
-        Using f As New FrmPlayer
-            f.Show()
-            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
+        Using f As FrmPlayer = ReproduciendoUno()
             f.CmdPausa.PerformClick()
             Assert.True(f.CmdReproducir.Enabled)
             f.CmdReproducir.PerformClick()
@@ -97,9 +99,7 @@ Public Class FrmPlayerTests
 
     <Fact>
     Public Sub DetenerVuelveACero()
-        Using f As New FrmPlayer
-            f.Show()
-            Abrir(f, Mp3(carpeta, "uno.mp3", "Uno", "Ana", 75))
+        Using f As FrmPlayer = ReproduciendoUno()
             Esperar(1300)
             f.CmdDetener.PerformClick()
             Esperar(300)
