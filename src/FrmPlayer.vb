@@ -296,9 +296,14 @@ Public Class FrmPlayer
         sEntrada = sTemp
         sTemp = sSalida & ".txt"
 
-        ' File.Move throws if the .txt name already exists or the source file is no longer at
-        ' player.URL. A second click finds the .m3u already renamed.
-        System.IO.File.Move(sEntrada, sTemp)
+        ' File.Move fails if the .txt name already exists or the source file is no longer at
+        ' player.URL (a second click finds the .m3u already renamed). Then no list is shown.
+        Try
+            System.IO.File.Move(sEntrada, sTemp)
+        Catch ex As System.IO.IOException
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
 
         Dim F As FrmLista = New FrmLista
         ' FrmLista receives this same player object, so actions there affect this form's playback.

@@ -45,20 +45,27 @@ Module Ayuda
     ''' accepts, or cancels the dialog where ruta is Nothing.
     ''' </summary>
     Sub Abrir(ByVal f As MP3Record.FrmPlayer, ByVal ruta As String)
+        Contestar(f, ruta)
+        f.CmdAbrir.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next dialog opened over the form ultima, as Abrir describes.
+    ''' </summary>
+    Sub Contestar(ByVal ultima As Form, ByVal ruta As String)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                Dim dialogo As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                               If dialogo Is f Then Return
+                               If dialogo Is ultima Then Return
                                t.Dispose()
                                If ruta Is Nothing Then
-                                   dialogo.CancelButton.PerformClick()
+                                   dialogo.Close()
                                Else
                                    dialogo.ActiveControl.Text = ruta
                                    dialogo.AcceptButton.PerformClick()
                                End If
                            End Sub
         t.Start()
-        f.CmdAbrir.PerformClick()
     End Sub
 
     Sub Esperar(ByVal milisegundos As Integer)

@@ -26,6 +26,11 @@ Public Class FrmListaTests
             Assert.Equal(texto.Replace(vbCrLf, vbLf).TrimEnd(), l.rtbLista.Text.Replace(vbCrLf, vbLf).TrimEnd())
             Assert.False(l.rtbLista.Enabled)
 
+            ' A second click finds the .m3u already renamed: a message, and no second window.
+            Contestar(l, Nothing)
+            f.CmdVerLista.PerformClick()
+            Assert.Same(l, Application.OpenForms.OfType(Of FrmLista)().Single())
+
             l.CmdEditar.PerformClick()
             Assert.True(l.rtbLista.Enabled)
             l.rtbLista.Text = "dos.mp3"
