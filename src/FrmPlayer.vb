@@ -129,7 +129,8 @@ Public Class FrmPlayer
                     Me.CmdVerLista.Enabled = False
                 End If
                 ' Assigning URL loads the file. The button states then follow from the
-                ' PlayStateChange events it raises.
+                ' PlayStateChange events it raises. A new file counts with no paused offset.
+                Me.tiempopausa = String.Empty
                 player.URL = .FileName
 
             End If
@@ -194,6 +195,8 @@ Public Class FrmPlayer
                 Me.CmdPausa.Enabled = False
                 Me.Timer1.Stop()
                 Me.Timer1.Enabled = False
+                ' Playing again after a stop counts from the start, not from the last pause.
+                Me.tiempopausa = String.Empty
         End Select
     End Sub
 
@@ -207,7 +210,7 @@ Public Class FrmPlayer
         segundos = segundos - (minutos * 60)
 
         ' tiempopausa starts as Nothing. VB's = treats Nothing as equal to String.Empty, so this
-        ' branch runs until the first pause.
+        ' branch runs until a pause, and again after a stop or a newly opened file.
         If Me.tiempopausa = String.Empty Then
             Me.lblTiempoReproduccion.Text = minutos.ToString("00") & ":" & segundos.ToString("00")
         Else

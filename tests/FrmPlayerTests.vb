@@ -70,6 +70,17 @@ Public Class FrmPlayerTests
             f.CmdReproducir.PerformClick()
             Esperar(1300)
             Assert.Equal("00:02", f.lblTiempoReproduccion.Text)
+
+            ' After a stop, and in a newly opened file, the count starts again with no paused time.
+            f.CmdPausa.PerformClick()
+            f.CmdDetener.PerformClick()
+            f.CmdReproducir.PerformClick()
+            Esperar(1300)
+            Assert.Equal("00:01", f.lblTiempoReproduccion.Text)
+            f.CmdPausa.PerformClick()
+            Abrir(f, Mp3(carpeta, "tres.mp3", "Tres", "Ana", 2))
+            Esperar(1300)
+            Assert.Equal("00:01", f.lblTiempoReproduccion.Text)
         End Using
     End Sub
 
