@@ -9,7 +9,7 @@ Module Ayuda
 
     ''' <summary>
     ''' Writes about segundos of silent MPEG-1 Layer III frames (32 kbps, 44.1 kHz, mono) and tags
-    ''' them; autor Nothing leaves the file without an interpreter.
+    ''' them; titulo or autor Nothing leaves the file without that tag.
     ''' </summary>
     Function Mp3(ByVal carpeta As String, ByVal nombre As String, ByVal titulo As String, ByVal autor As String, ByVal segundos As Integer) As String
         Dim ruta As String = Path.Combine(carpeta, nombre)

@@ -55,8 +55,8 @@ Public Class FrmPlayerTests
             Assert.True(f.CmdAnterior.Enabled And f.CmdDetener.Enabled And f.CmdSiguiente.Enabled And f.CmdPausa.Enabled)
             Assert.False(f.CmdReproducir.Enabled)
 
-            Abrir(f, Mp3(carpeta, "anonimo.mp3", "Anonimo", Nothing, 2))
-            Assert.Equal("Anonimo", f.lblCancion.Text)
+            Abrir(f, Mp3(carpeta, "anonimo.mp3", Nothing, Nothing, 2))
+            Assert.Equal("anonimo", f.lblCancion.Text)
             Assert.Equal("Interprete Desconocido", f.lblInterprete.Text)
         End Using
     End Sub

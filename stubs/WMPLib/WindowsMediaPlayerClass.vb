@@ -96,7 +96,8 @@ Public Class Media
     End Property
 
     ''' <summary>
-    ''' "title" or "author" from the file's tags. A value that the file does not hold fails.
+    ''' "title" or "author" from the file's tags. A file with no title goes by its file name; an
+    ''' author that the file does not hold fails.
     ''' </summary>
     Public Function getItemInfoByType(ByVal name As String, ByVal language As String, ByVal index As Integer) As String
         Dim valor As String = Nothing
@@ -104,6 +105,7 @@ Public Class Media
             Select Case name.ToLowerInvariant()
                 Case "title"
                     valor = archivo.Tag.Title
+                    If String.IsNullOrEmpty(valor) Then valor = Path.GetFileNameWithoutExtension(ruta)
                 Case "author"
                     valor = archivo.Tag.FirstPerformer
             End Select
