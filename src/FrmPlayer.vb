@@ -121,9 +121,7 @@ Public Class FrmPlayer
             .Filter = "Listas de canciones (*.m3u)|*.m3u|Archivos Mpeg Layer 3 (*.mp3)|*.mp3|Archivos de Audio CD (*.cda)|*.cda|Archivos de Windows Media Player (*.wma)|*.wma"
 
             If .ShowDialog() = DialogResult.OK Then
-                ' EndsWith is case-sensitive here, so a name ending in ".M3U" leaves the playlist
-                ' button disabled.
-                If .FileName.EndsWith("m3u") = True Then
+                If .FileName.EndsWith("m3u", StringComparison.OrdinalIgnoreCase) = True Then
                     Me.CmdVerLista.Enabled = True
                 Else
                     Me.CmdVerLista.Enabled = False
