@@ -94,7 +94,7 @@ Public Class FrmPlayer
 #Enable Warning BC40010 ' La ventana o evento de la herencia 'ModeChange' se altera o no se admite en esta versión de .NET Framework.
 #Enable Warning BC40010 ' La ventana o evento de la herencia 'MediaFilesChange' se altera o no se admite en esta versión de .NET Framework.
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmPlayer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Top = 80
         Me.Left = 80
         Me.Text = "Reproductor de Audio v. " & Application.ProductVersion.Substring(0, 5)
@@ -239,7 +239,7 @@ Public Class FrmPlayer
         lblTiempoReproduccion.Text = "00:00"
     End Sub
 
-    Private Sub CmdCerrar_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCerrar.Click
+    Private Sub CmdCerrar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCerrar.Click
         Me.Close()
     End Sub
 
