@@ -285,7 +285,6 @@ Public Class FrmPlayer
     ''' "lista.m3u" becomes "lista.txt".
     ''' </summary>
     Private Sub CmdVerLista_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdVerLista.Click
-        Dim Lista As Process = New Process
         Dim sTemp As String
         Dim sSalida As String
         Dim sEntrada As String
