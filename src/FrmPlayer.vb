@@ -164,14 +164,13 @@ Public Class FrmPlayer
                 Me.CmdPausa.Enabled = True
 
                 Me.lblTitulo.Text = "Reprodución en curso:"
-                ' CObj makes the call late-bound, which Option Strict Off allows. Unlike the
-                ' author lookup, a failure here is not caught.
-                lblCancion.Text = CObj(player.currentMedia).getItemInfobyType("title", "", 0)
+                ' Unlike the author lookup, a failure here is not caught.
+                lblCancion.Text = player.currentMedia.getItemInfoByType("title", "", 0)
                 lblCantante.Text = "Interprete de la canción:"
                 ' A failed author lookup falls back to a fixed text instead of aborting the
                 ' handler.
                 Try
-                    lblInterprete.Text = CObj(player.currentMedia).getItemInfoByType("author", "", 0)
+                    lblInterprete.Text = player.currentMedia.getItemInfoByType("author", "", 0)
                 Catch ex As Exception
                     lblInterprete.Text = "Interprete Desconocido"
                 End Try
